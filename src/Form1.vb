@@ -52,8 +52,8 @@ Public Class Form1
         Dim tq As String = vbCrLf & vbCrLf & vbCrLf
         Dim tw As String = vbCrLf & vbCrLf
 
-        ' A reloaded block can start with extra line breaks; this single pass turns each run of
-        ' three breaks into two, keeping one blank line before each heading.
+        ' A block read from an older file can start with extra line breaks; this single pass turns
+        ' each run of three breaks into two, keeping one blank line before each heading.
         GroceryList = GroceryList.Replace(tq, tw)
 
         TextBox1.Text = GroceryList
@@ -88,6 +88,7 @@ Public Class Form1
 
         LineToPrint = TextBox1.Text
         e.Graphics.DrawString(LineToPrint, FontToPrint, Brushes.Black, 80, 80)
+        FontToPrint.Dispose()
 
     End Sub
 
@@ -105,8 +106,8 @@ Public Class Form1
         Dim ListItem2 As String
         Dim DeptString As String
 
-        ' The check is on the untrimmed text, so spaces alone still add an empty "*" line.
-        If String.IsNullOrEmpty(TextBox2.Text) Then
+        ' The check is on the trimmed text, so spaces alone add nothing.
+        If String.IsNullOrEmpty(Trim(TextBox2.Text)) Then
             ' Clears the pick so nothing is added without text; the event this raises comes back
             ' here and stops.
             ListBox1.SelectedIndex = -1 'RESET LISTBOX
@@ -216,8 +217,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Writes ten counts, GroceryList, then ten blocks, each ended by "}" and a line break, in the
-    ''' order OpenFile reads them. An item holding "}" ends its field early and shifts every later
-    ''' field.
+    ''' order OpenFile reads them. Every line of a block ends with a line break, so each block's "}"
+    ''' starts a line, which an item's "}" never does.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
@@ -278,8 +279,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Reads fields in the order Button1_Click writes them. A missing "}" makes IndexOf return -1
-    ''' and Substring throw.
+    ''' Reads fields in the order Button1_Click writes them; a text field ends at the first "}" that
+    ''' starts a line. A count field with no "}" makes IndexOf return -1 and Substring throw.
     ''' </summary>
     Private Sub OpenFile()
         Dim file_name As String = directory & "grocerylist.txt"
@@ -351,72 +352,71 @@ Public Class Form1
         text_read = text_read.Substring(endofstring)
         SnacksL = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 1
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         ' This value is replaced when compilelist runs at the end.
         GroceryList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        ' Block fields skip the "}" and the carriage return, leaving the line feed at the start of
-        ' the next block.
-        endofstring += 2
+        ' Text fields skip the "}" and its line break, so the next block starts as it was saved.
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         BakeryList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         DairyList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         DeliList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         DrinksList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         FrozenList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         VeggiesList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         GeneralList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         MeatList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         PharmacyList = after
 
-        endofstring = text_read.IndexOf("}")
+        endofstring = text_read.IndexOf(vbLf & "}") + 1
         after = text_read.Substring(0, endofstring)
-        endofstring += 2
+        endofstring += 3
         text_read = text_read.Substring(endofstring)
         SnacksList = after
 

@@ -42,11 +42,6 @@ Public Class Form1Tests
         End Get
     End Property
 
-    ' The display's lines without the blank ones, which a reloaded list may add.
-    Private Function Entries(shown As Form1) As String()
-        Return shown.TextBox1.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-    End Function
-
     ' Presses the button and closes each box it opens, returning their kinds and messages.
     Private Function BoxesOpenedBy(button As Button) As List(Of String)
         Dim opened As New List(Of String)
@@ -70,10 +65,10 @@ Public Class Form1Tests
         Assert.True(Directory.Exists(folder))
         Add("milk", "Dairy")
         form.Button1.PerformClick()
-        Dim saved = Entries(form)
+        Dim saved = form.TextBox1.Text
         form.Button3.PerformClick()
 
-        Assert.Equal(saved, Entries(ShowForm()))
+        Assert.Equal(saved, ShowForm().TextBox1.Text)
     End Sub
 
     <Fact>
@@ -110,12 +105,20 @@ Public Class Form1Tests
         form.Button4.PerformClick()
         Assert.Equal(shown, form.TextBox1.Text)
 
+        Add("jam}", "Bakery")
         form.Button1.PerformClick()
-        Dim saved = Entries(form)
+        Dim saved = form.TextBox1.Text
+        Dim file = SavedText
         form.Button3.PerformClick()
         Add("bread", "Bakery")
         form.Button4.PerformClick()
-        Assert.Equal(saved, Entries(form))
+        Assert.Equal(saved, form.TextBox1.Text)
+
+        ' Saving and opening again changes neither the file nor the display.
+        form.Button1.PerformClick()
+        Assert.Equal(file, SavedText)
+        form.Button4.PerformClick()
+        Assert.Equal(saved, form.TextBox1.Text)
     End Sub
 
     <Fact>
