@@ -108,7 +108,7 @@ Public Class Form1Tests
         Add("jam}", "Bakery")
         form.Button1.PerformClick()
         Dim saved = form.TextBox1.Text
-        Dim file = SavedText
+        Dim savedFile = SavedText
         form.Button3.PerformClick()
         Add("bread", "Bakery")
         form.Button4.PerformClick()
@@ -116,7 +116,7 @@ Public Class Form1Tests
 
         ' Saving and opening again changes neither the file nor the display.
         form.Button1.PerformClick()
-        Assert.Equal(file, SavedText)
+        Assert.Equal(savedFile, SavedText)
         form.Button4.PerformClick()
         Assert.Equal(saved, form.TextBox1.Text)
     End Sub
