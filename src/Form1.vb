@@ -99,7 +99,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Picking a department adds the typed item to it. The selection stays, so picking the same
-    ''' department again raises no event until TextBox2_TextChanged clears it.
+    ''' department again raises no event until TextBox2_GotFocus clears it.
     ''' </summary>
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim ListItem As String = ListBox1.Text
@@ -174,10 +174,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Runs on GotFocus despite its name; clearing the selection lets the next pick of the same
+    ''' Runs on GotFocus; clearing the selection lets the next pick of the same
     ''' department raise ListBox1_SelectedIndexChanged.
     ''' </summary>
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
+    Private Sub TextBox2_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
         ListBox1.SelectedIndex = -1
     End Sub
 
