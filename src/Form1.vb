@@ -102,8 +102,7 @@ Public Class Form1
     ''' department again raises no event until TextBox2_GotFocus clears it.
     ''' </summary>
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim ListItem As String = ListBox1.Text
-        Dim ListItem2 As String
+        Dim GroceryItem As String
         Dim DeptString As String
 
         ' The check is on the trimmed text, so spaces alone add nothing.
@@ -114,57 +113,56 @@ Public Class Form1
         Else
 
             'Get items on the list
-            ListItem2 = TextBox2.Text
+            GroceryItem = TextBox2.Text
 
             'Trim spaces frm beg or end of string
-            ListItem2 = Trim(ListItem2)
+            GroceryItem = Trim(GroceryItem)
 
             'DETERMINE WHICH DEPARTMENT AND ADD ITEMS ACCORDINGLY
-            DeptString = ListItem
-
+            DeptString = ListBox1.Text
             ' Cases must match the ListBox1 items exactly; a name matching none adds nothing, yet
             ' the typed text is still cleared.
             Select Case DeptString
                 Case "Bakery"
                     BakeryL = BakeryL + 1
                     ' Example: "milk" under Dairy appends "*milk" and a line break.
-                    BakeryList = BakeryList + ("*") + (ListItem2) & vbCrLf
+                    BakeryList = BakeryList & "*" & GroceryItem & vbCrLf
 
                 Case "Dairy"
                     DairyL = DairyL + 1
-                    DairyList = DairyList + ("*") + (ListItem2) & vbCrLf
+                    DairyList = DairyList & "*" & GroceryItem & vbCrLf
 
                 Case "Deli"
                     DeliL = DeliL + 1
-                    DeliList = DeliList + ("*") + (ListItem2) & vbCrLf
+                    DeliList = DeliList & "*" & GroceryItem & vbCrLf
 
                 Case "Drinks"
                     DrinksL = DrinksL + 1
-                    DrinksList = DrinksList + ("*") + (ListItem2) & vbCrLf
+                    DrinksList = DrinksList & "*" & GroceryItem & vbCrLf
 
                 Case "Frozen"
                     FrozenL = FrozenL + 1
-                    FrozenList = FrozenList + ("*") + (ListItem2) & vbCrLf
+                    FrozenList = FrozenList & "*" & GroceryItem & vbCrLf
 
                 Case "Fruits & Vegetables"
                     VeggiesL = VeggiesL + 1
-                    VeggiesList = VeggiesList + ("*") + (ListItem2) & vbCrLf
+                    VeggiesList = VeggiesList & "*" & GroceryItem & vbCrLf
 
                 Case "General"
                     GeneralL = GeneralL + 1
-                    GeneralList = GeneralList + ("*") + (ListItem2) & vbCrLf
+                    GeneralList = GeneralList & "*" & GroceryItem & vbCrLf
 
                 Case "Meat"
                     MeatL = MeatL + 1
-                    MeatList = MeatList + ("*") + (ListItem2) & vbCrLf
+                    MeatList = MeatList & "*" & GroceryItem & vbCrLf
 
                 Case "Pharmacy"
                     PharmacyL = PharmacyL + 1
-                    PharmacyList = PharmacyList + ("*") + (ListItem2) & vbCrLf
+                    PharmacyList = PharmacyList & "*" & GroceryItem & vbCrLf
 
                 Case "Snacks"
                     SnacksL = SnacksL + 1
-                    SnacksList = SnacksList + ("*") + (ListItem2) & vbCrLf
+                    SnacksList = SnacksList & "*" & GroceryItem & vbCrLf
             End Select
 
             TextBox2.Text = ""
