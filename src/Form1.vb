@@ -49,12 +49,9 @@ Public Class Form1
             GroceryList = GroceryList & SnacksList
         End If
 
-        Dim tq As String = vbCrLf & vbCrLf & vbCrLf
-        Dim tw As String = vbCrLf & vbCrLf
-
         ' A block read from an older file can start with extra line breaks; this single pass turns
         ' each run of three breaks into two, keeping one blank line before each heading.
-        GroceryList = GroceryList.Replace(tq, tw)
+        GroceryList = GroceryList.Replace(vbCrLf & vbCrLf & vbCrLf, vbCrLf & vbCrLf)
 
         TextBox1.Text = GroceryList
 
@@ -84,10 +81,8 @@ Public Class Form1
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim FontToPrint As New Font("Courier New", 9)
-        Dim LineToPrint As String
 
-        LineToPrint = TextBox1.Text
-        e.Graphics.DrawString(LineToPrint, FontToPrint, Brushes.Black, 80, 80)
+        e.Graphics.DrawString(TextBox1.Text, FontToPrint, Brushes.Black, 80, 80)
         FontToPrint.Dispose()
 
     End Sub
