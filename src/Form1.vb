@@ -259,12 +259,9 @@ Public Class Form1
 
 
         ' Makes the folder on first run before OpenFile; a missing file is handled there.
-        If System.IO.Directory.Exists(directory) = True Then
-
-        Else
+        If Not System.IO.Directory.Exists(directory) Then
             'Create new.
             System.IO.Directory.CreateDirectory(directory)
-
         End If
 
         OpenFile()
